@@ -7,10 +7,11 @@ Module ModuleStartParameterAcquisition
         For Each StartParameterData In System.Environment.GetCommandLineArgs()
             If ArgumentCount = 0 Then
                 ExecutePathFileName = StartParameterData
+                ' The split is at the last directory separator ("\" on Windows, "/" under Mono):
                 ' "C:\Tools\App.exe" gives path "C:\Tools", file "App.exe" and base "App". A file
                 ' name with no "." makes Left get -1 and throw.
-                ExecutePathName = Left(ExecutePathFileName, InStrRev(ExecutePathFileName, "\") - 1)
-                ExecuteFileName = Right(ExecutePathFileName, Len(ExecutePathFileName) - InStrRev(ExecutePathFileName, "\"))
+                ExecutePathName = Left(ExecutePathFileName, InStrRev(ExecutePathFileName, IO.Path.DirectorySeparatorChar) - 1)
+                ExecuteFileName = Right(ExecutePathFileName, Len(ExecutePathFileName) - InStrRev(ExecutePathFileName, IO.Path.DirectorySeparatorChar))
                 ExecuteBaseName = Left(ExecuteFileName, InStrRev(ExecuteFileName, ".") - 1)
                 ' This is built here so that /H and the unknown-option message can use it.
                 HelpMessage = "画面をキャプチャーします。" & vbCrLf & vbCrLf &
