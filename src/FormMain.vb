@@ -173,7 +173,7 @@ Public Class FormMain
                 ' When the check fails, nothing is written, but Bmp is still returned, so the
                 ' preview still updates.
                 If FuncPathFileExistsCheck(ThisModuleName, FormMain.TextBoxPathName.Text, "", True) = True Then
-                    Bmp.Save(FormMain.TextBoxPathName.Text & "\" & FormMain.TextBoxFileName.Text, ImageFormat.Png)
+                    Bmp.Save(IO.Path.Combine(FormMain.TextBoxPathName.Text, FormMain.TextBoxFileName.Text), ImageFormat.Png)
                     '
                 Else
                     '
@@ -260,7 +260,7 @@ Public Class FormMain
                 ' Unlike CaptureSettingScreen, this failure branch only shows the message and
                 ' writes no error log.
                 If FuncPathFileExistsCheck("FormMain.CaptureActiveWindow", FormMain.TextBoxPathName.Text, "", True) = True Then
-                    Bmp.Save(FormMain.TextBoxPathName.Text & "\" & FormMain.TextBoxFileName.Text, ImageFormat.Png)
+                    Bmp.Save(IO.Path.Combine(FormMain.TextBoxPathName.Text, FormMain.TextBoxFileName.Text), ImageFormat.Png)
                     '
                 Else
                     '

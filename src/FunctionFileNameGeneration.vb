@@ -22,13 +22,14 @@ Module FunctionFileNameGeneration
             Dim FileNameMax As String = "00"
             Dim FileNameLimit As String = "99"
 
-            Dim FileNameGet As String = UCase(FormMain.TextBoxPathName.Text & "\" & FormMain.TextBoxFileName.Text)
+            Dim FileNameGet As String = UCase(Path.Combine(FormMain.TextBoxPathName.Text, ImageSaveFileName))
 
             For Each fileName As String In allFiles
                 FileNameCopy = fileName
                 FileNameRead = "00"
                 ' Drops the trailing seven characters (" NN.png") and compares, ignoring case,
-                ' with the folder and name from the text boxes.
+                ' with the folder from the text box and the base name, joined as EnumerateFiles
+                ' joins them.
                 If FileNameGet = UCase(Left(FileNameCopy, Len(FileNameCopy) - 7)) Then
                     If Mid(FileNameCopy, Len(FileNameCopy) - 6, 1) = " " Then
                         FileNameRead = Mid(FileNameCopy, Len(FileNameCopy) - 5, 2)

@@ -15,7 +15,7 @@ extern int GdipReleaseDC(void *graphics, void *hdc);
 extern int GdipCreateBitmapFromScan0(int width, int height, int stride, int format, unsigned char *scan0, void **bitmap);
 extern int GdipDrawImageRectI(void *graphics, void *image, int x, int y, int width, int height);
 extern int GdipDisposeImage(void *image);
-#define PixelFormat32bppRGB 0x00022009
+#define PixelFormat32bppARGB 0x0026200A
 #define GW_HWNDNEXT 2
 
 typedef struct { int left, top, right, bottom; } RECT;
@@ -115,6 +115,8 @@ int BitBlt(void *graphics, int x, int y, int width, int height, DC *source, int 
     bottom = ySource + height < screen.height ? ySource + height : screen.height;
 
     pixels = calloc((size_t)width * height, 4);
+    for (i = 3; i < width * height * 4; i += 4)
+        pixels[i] = 0xff;
     if (right > left && bottom > top) {
         image = XGetImage(d, root, left, top, right - left, bottom - top, AllPlanes, ZPixmap);
         for (j = 0; image && j < bottom - top; j++)
@@ -130,7 +132,7 @@ int BitBlt(void *graphics, int x, int y, int width, int height, DC *source, int 
             XDestroyImage(image);
     }
 
-    GdipCreateBitmapFromScan0(width, height, width * 4, PixelFormat32bppRGB, pixels, &bitmap);
+    GdipCreateBitmapFromScan0(width, height, width * 4, PixelFormat32bppARGB, pixels, &bitmap);
     GdipReleaseDC(graphics, graphics);
     GdipDrawImageRectI(graphics, bitmap, x, y, width, height);
     GdipGetDC(graphics, &hdc);

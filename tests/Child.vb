@@ -80,6 +80,17 @@ Public Module Child
         Loop
     End Sub
 
+    ''' <summary>Runs another program while the program's windows go on answering, and returns its output.</summary>
+    Public Function Run(program As String, arguments As String) As String
+        Using other As Process = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output = other.StandardOutput.ReadToEndAsync()
+            Do Until other.HasExited
+                Wait(10)
+            Loop
+            Return output.Result
+        End Using
+    End Function
+
     <STAThread>
     Public Function Main() As Integer
         Home = Environment.GetEnvironmentVariable("HOME")

@@ -1,0 +1,122 @@
+Imports System.IO
+
+Public Class CaptureTests
+
+    ''' <summary>Shows a red window at 50,50 (100 x 100) on the screen, under the main form's left.</summary>
+    Private Shared Function RedWindow() As Form
+        Dim red As New Form With {.FormBorderStyle = FormBorderStyle.None, .BackColor = Color.Red, .ShowInTaskbar = False,
+                                  .StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(50, 50, 100, 100)}
+        red.Show()
+        MainForm.Show()
+        Wait(500)
+        Return red
+    End Function
+
+    Private Shared Function Saved() As Bitmap
+        Using stream As New MemoryStream(File.ReadAllBytes(Path.Combine(MainForm.TextBoxPathName.Text, MainForm.TextBoxFileName.Text)))
+            Return New Bitmap(stream)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub PrimarySavesTheScreenOnTheDesktop()
+        If Started() Then Exit Sub
+        RedWindow()
+        MainForm.ButtonPrimary.PerformClick()
+        Assert.Equal(Desktop, MainForm.TextBoxPathName.Text)
+        Dim image = Saved()
+        Assert.Equal(Screen.AllScreens(0).Bounds.Size, image.Size)
+        Assert.Equal(Color.Red.ToArgb(), image.GetPixel(100, 100).ToArgb())
+        Assert.Equal(image.Size, MainForm.PictureBox1.Image.Size)
+    End Sub
+
+    <Fact>
+    Public Sub CuttingTakesTheRegionWithWhatLiesOffTheScreenBlack()
+        If Started() Then Exit Sub
+        RedWindow()
+        MainForm.TextBoxCuttingLeft.Text = "-100"
+        MainForm.TextBoxCuttingTop.Text = "0"
+        MainForm.TextBoxCuttingWidth.Text = "300"
+        MainForm.TextBoxCuttingHeight.Text = "200"
+        MainForm.ButtonCutting.PerformClick()
+        Dim image = Saved()
+        Assert.Equal(New Size(300, 200), image.Size)
+        Assert.Equal(Color.Black.ToArgb(), image.GetPixel(50, 100).ToArgb())
+        Assert.Equal(Color.Red.ToArgb(), image.GetPixel(200, 100).ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub CuttingBoxIsSavedWhenLeft()
+        If Started() Then Exit Sub
+        MainForm.Show()
+        MainForm.TextBoxCuttingWidth.Select()
+        MainForm.TextBoxCuttingWidth.Text = "640"
+        MainForm.ButtonClose.Select()
+        Wait(100)
+        Settings.Reload()
+        Assert.Equal(640, Settings.Cutting_Width)
+    End Sub
+
+    <Fact>
+    Public Sub ActiveTakesTheFrontWindowAndShadowRemoveTrimsIt()
+        If Started() Then Exit Sub
+        MainForm.Show()
+        Wait(300)
+        MainForm.ButtonActive.PerformClick()
+        Dim whole = Saved().Size
+        Dim geometry = Run("xwininfo", "-name """ & MainForm.Text & """")
+        Assert.Contains("Width: " & whole.Width & vbLf, geometry)
+        Assert.Contains("Height: " & whole.Height & vbLf, geometry)
+        MainForm.CheckBoxShadowRemove.Checked = True
+        MainForm.ButtonActive.PerformClick()
+        Assert.Equal(New Size(whole.Width - 2 * Settings.ShadowDot, whole.Height - Settings.ShadowDot), Saved().Size)
+    End Sub
+
+    <Fact>
+    Public Sub BufferPutsTheImageOnTheClipboard()
+        If Started() Then Exit Sub
+        MainForm.Show()
+        MainForm.RadioButtonBuffer.Checked = True
+        MainForm.ButtonPrimary.PerformClick()
+        Wait(500)
+        Assert.Contains("PIXMAP", Run("xclip", "-o -selection clipboard -t TARGETS"))
+        Assert.Empty(Directory.GetFiles(Desktop))
+    End Sub
+
+    <Fact>
+    Public Sub NamedCapturesTakeTheNextSerial()
+        If Started() Then Exit Sub
+        Settings.ImageSaveFileName = "Shot"
+        MainForm.Show()
+        Assert.Equal("Shot 00.png", MainForm.TextBoxFileName.Text)
+        MainForm.ButtonPrimary.PerformClick()
+        MainForm.ButtonPrimary.PerformClick()
+        Assert.Equal({"Shot 00.png", "Shot 01.png"}, Directory.GetFiles(Desktop).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+    End Sub
+
+    <Fact>
+    Public Sub SerialLimitDisablesEveryCaptureButton()
+        If Started() Then Exit Sub
+        Settings.ImageSaveFileName = "Shot"
+        File.WriteAllText(Path.Combine(Desktop, "Shot 98.png"), "")
+        MainForm.Show()
+        Assert.Contains("制限値の 99", Messages.Single())
+        Assert.False(MainForm.ButtonPrimary.Enabled Or MainForm.ButtonActive.Enabled Or MainForm.ButtonCutting.Enabled Or MainForm.Button1st.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub MissingFolderFailsTheSaveAndLogsIt()
+        If Started() Then Exit Sub
+        Dim folder = Path.Combine(Home, "Shots")
+        Directory.CreateDirectory(folder)
+        Settings.ImageSavePathName = folder
+        Settings.SpecifyPriority = True
+        MainForm.Show()
+        Assert.True(MainForm.RadioButtonSpecify.Checked)
+        Directory.Delete(folder)
+        MainForm.ButtonPrimary.PerformClick()
+        Assert.Equal("保存に失敗しました。", Messages.Last())
+        Assert.Contains("保存に失敗しました。", File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS")))
+    End Sub
+
+End Class
