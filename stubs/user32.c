@@ -191,6 +191,12 @@ unsigned int GetWindowThreadProcessId(Window hwnd, unsigned int *processId)
     return *processId ? 1 : 0;
 }
 
+int IsWindowVisible(Window hwnd)
+{
+    XWindowAttributes attributes;
+    return display() && XGetWindowAttributes(display(), hwnd, &attributes) && attributes.map_state == IsViewable;
+}
+
 /* Raises the window to the front and gives it the keyboard focus. */
 int SetForegroundWindow(Window hwnd)
 {

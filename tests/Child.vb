@@ -49,7 +49,8 @@ Public Module Child
         Home = Path.Combine(Path.GetTempPath(), "VelteRio.Tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(Home, "Desktop"))
         Dim testClass As String = New StackFrame(1).GetMethod().DeclaringType.FullName
-        Dim start As New ProcessStartInfo("mono", """" & New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath & """ " & options) With {
+        Dim program As String = New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath
+        Dim start As New ProcessStartInfo("mono", """" & program & """ " & options) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         start.EnvironmentVariables(TestVariable) = testClass & "." & test
         start.EnvironmentVariables("HOME") = Home
