@@ -33,6 +33,8 @@ Module ModuleStartParameterAcquisition
                         MsgBox(HelpMessage, MsgBoxStyle.Information, DialogTitle)
                     Case UCase("/FormSetting=Show")
                         FormSettingShowFlag = True
+                    Case "/FPNC"
+                        DisplaySizeNoCheckFlag = True
                     Case Else
                         ' These two compare exactly, so "/logout" is reported as unknown.
                         If "/LogOut" = StartParameterData Then

@@ -31,6 +31,16 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Public Sub NumberedButtonsTakeTheirMonitor()
+        If Started() Then Exit Sub
+        MainForm.Show()
+        MainForm.Button3rd.PerformClick()
+        Assert.Equal(Screen.AllScreens(2).Bounds.Size, Saved().Size)
+        MainForm.Button2nd.PerformClick()
+        Assert.Equal(Screen.AllScreens(1).Bounds.Size, Saved().Size)
+    End Sub
+
+    <Fact>
     Public Sub CuttingTakesTheRegionWithWhatLiesOffTheScreenBlack()
         If Started() Then Exit Sub
         RedWindow()
