@@ -42,9 +42,10 @@ static Window parent_of(Window window, Window **children, unsigned int *count)
 
 DC *GetDC(Window hwnd)
 {
-    DC *dc = malloc(sizeof *dc);
+    DC *dc;
     if (!display())
         return NULL;
+    dc = malloc(sizeof *dc);
     dc->window = hwnd ? hwnd : DefaultRootWindow(display());
     return dc;
 }
@@ -67,11 +68,12 @@ int ReleaseDC(Window hwnd, DC *dc)
  */
 Window GetForegroundWindow(void)
 {
-    Window root, parent, *children, front = 0;
+    Window *children, front = 0;
     unsigned int count, i;
     XWindowAttributes attributes;
-    if (!display() || !XQueryTree(display(), DefaultRootWindow(display()), &root, &parent, &children, &count))
+    if (!display())
         return 0;
+    parent_of(DefaultRootWindow(display()), &children, &count);
     for (i = count; i-- > 0 && !front;)
         if (XGetWindowAttributes(display(), children[i], &attributes) && attributes.map_state == IsViewable && !attributes.override_redirect)
             front = children[i];

@@ -94,14 +94,19 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
-    Public Sub NamedCapturesTakeTheNextSerial()
+    Public Sub SpecifyCapturesTakeTheNextSerial()
         If Started() Then Exit Sub
+        Dim folder = Path.Combine(Home, "Shots")
+        Directory.CreateDirectory(folder)
+        Settings.ImageSavePathName = folder
+        Settings.SpecifyPriority = True
         Settings.ImageSaveFileName = "Shot"
         MainForm.Show()
+        Assert.Equal(folder, MainForm.TextBoxPathName.Text)
         Assert.Equal("Shot 00.png", MainForm.TextBoxFileName.Text)
         MainForm.ButtonPrimary.PerformClick()
         MainForm.ButtonPrimary.PerformClick()
-        Assert.Equal({"Shot 00.png", "Shot 01.png"}, Directory.GetFiles(Desktop).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.Equal({"Shot 00.png", "Shot 01.png"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
     End Sub
 
     <Fact>
