@@ -12,6 +12,14 @@ Public Class CaptureTests
         Return red
     End Function
 
+    ''' <summary>A folder for Specify mode, chosen in the settings before the start.</summary>
+    Private Shared Function SpecifyFolder() As String
+        SpecifyFolder = Path.Combine(Home, "Shots")
+        Directory.CreateDirectory(SpecifyFolder)
+        Settings.ImageSavePathName = SpecifyFolder
+        Settings.SpecifyPriority = True
+    End Function
+
     Private Shared Function Saved() As Bitmap
         Using stream As New MemoryStream(File.ReadAllBytes(Path.Combine(MainForm.TextBoxPathName.Text, MainForm.TextBoxFileName.Text)))
             Return New Bitmap(stream)
@@ -96,10 +104,7 @@ Public Class CaptureTests
     <Fact>
     Public Sub SpecifyCapturesTakeTheNextSerial()
         If Started() Then Exit Sub
-        Dim folder = Path.Combine(Home, "Shots")
-        Directory.CreateDirectory(folder)
-        Settings.ImageSavePathName = folder
-        Settings.SpecifyPriority = True
+        Dim folder = SpecifyFolder()
         Settings.ImageSaveFileName = "Shot"
         MainForm.Show()
         Assert.Equal(folder, MainForm.TextBoxPathName.Text)
@@ -122,16 +127,13 @@ Public Class CaptureTests
     <Fact>
     Public Sub MissingFolderFailsTheSaveAndLogsIt()
         If Started() Then Exit Sub
-        Dim folder = Path.Combine(Home, "Shots")
-        Directory.CreateDirectory(folder)
-        Settings.ImageSavePathName = folder
-        Settings.SpecifyPriority = True
+        Dim folder = SpecifyFolder()
         MainForm.Show()
         Assert.True(MainForm.RadioButtonSpecify.Checked)
         Directory.Delete(folder)
         MainForm.ButtonPrimary.PerformClick()
         Assert.Equal("保存に失敗しました。", Messages.Last())
-        Assert.Contains("保存に失敗しました。", File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS")))
+        Assert.Contains("保存に失敗しました。", ErrorLog())
     End Sub
 
 End Class

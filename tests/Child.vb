@@ -65,6 +65,11 @@ Public Module Child
         Return True
     End Function
 
+    ''' <summary>The error log that LogErrorOut writes on the desktop.</summary>
+    Public Function ErrorLog() As String
+        Return File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS"))
+    End Function
+
     ''' <summary>The answers to give the next dialogs, in order; a dialog with none left gets OK.</summary>
     Public Sub Answer(ParamArray results As DialogResult())
         For Each result In results

@@ -48,7 +48,7 @@ Public Class IntervalTests
     <Fact>
     Public Sub BadCaptureButtonIsLoggedAndEndsTheProgram()
         If Started(ends:=True) Then
-            Assert.Contains("CaptureButton = 'Bad'", File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS")))
+            Assert.Contains("CaptureButton = 'Bad'", ErrorLog())
             Exit Sub
         End If
         Settings.CaptureButton = "Bad"

@@ -64,7 +64,7 @@ Public Class StartTests
     <Fact>
     Public Sub SettingOptionWithoutCommaIsLoggedAndEnds()
         If Started("/Setting=NoComma", ends:=True) Then
-            Assert.Contains("NoComma", File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS")))
+            Assert.Contains("NoComma", ErrorLog())
             Exit Sub
         End If
         MainForm.Show()
@@ -73,7 +73,7 @@ Public Class StartTests
     <Fact>
     Public Sub SettingOptionWithUnknownNameIsLoggedAndEnds()
         If Started("/Setting=NoSuchSetting,1", ends:=True) Then
-            Assert.Contains("NoSuchSetting", File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS")))
+            Assert.Contains("NoSuchSetting", ErrorLog())
             Exit Sub
         End If
         Answer(DialogResult.Yes)
