@@ -56,11 +56,13 @@ Public Module Child
         start.EnvironmentVariables("HOME") = Home
         start.EnvironmentVariables("MONO_IOMAP") = "all"
         Using run As Process = Process.Start(start)
+            Dim output = run.StandardOutput.ReadToEndAsync()
             Dim errors = run.StandardError.ReadToEndAsync()
-            Dim output As String = run.StandardOutput.ReadToEnd()
-            If Not run.WaitForExit(120000) Then run.Kill()
-            output &= errors.Result
-            Assert.True(run.ExitCode = 0 AndAlso output.Contains("PASSED") <> ends, output)
+            If Not run.WaitForExit(60000) Then
+                run.Kill()
+                run.WaitForExit()
+            End If
+            Assert.True(run.ExitCode = 0 AndAlso output.Result.Contains("PASSED") <> ends, output.Result & errors.Result)
         End Using
         Return True
     End Function
