@@ -82,9 +82,9 @@ Public Class CaptureTests
         Wait(300)
         MainForm.ButtonActive.PerformClick()
         Dim whole = Saved().Size
-        Dim geometry = Run("xwininfo", "-name """ & MainForm.Text & """")
-        Assert.Contains("Width: " & whole.Width & vbLf, geometry)
-        Assert.Contains("Height: " & whole.Height & vbLf, geometry)
+        Dim window = Geometry(MainForm.Text)
+        Assert.Contains("Width: " & whole.Width & vbLf, window)
+        Assert.Contains("Height: " & whole.Height & vbLf, window)
         MainForm.CheckBoxShadowRemove.Checked = True
         MainForm.ButtonActive.PerformClick()
         Assert.Equal(New Size(whole.Width - 2 * Settings.ShadowDot, whole.Height - Settings.ShadowDot), Saved().Size)

@@ -99,6 +99,14 @@ Public Module Child
         End Using
     End Function
 
+    ''' <summary>What xwininfo tells of the window with the title, once it is there.</summary>
+    Public Function Geometry(title As String) As String
+        Dim watch = Stopwatch.StartNew()
+        Do
+            Geometry = Run("xwininfo", "-name """ & title & """")
+        Loop Until Geometry.Contains("Width") Or watch.ElapsedMilliseconds > 10000
+    End Function
+
     <STAThread>
     Public Function Main() As Integer
         Home = Environment.GetEnvironmentVariable("HOME")

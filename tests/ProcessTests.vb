@@ -2,13 +2,6 @@ Imports System.IO
 
 Public Class ProcessTests
 
-    Private Shared Function Geometry(title As String) As String
-        Dim watch = Stopwatch.StartNew()
-        Do
-            Geometry = Run("xwininfo", "-name " & title)
-        Loop Until Geometry.Contains("Width") Or watch.ElapsedMilliseconds > 10000
-    End Function
-
     <Fact>
     Public Sub ChosenProcessIsBroughtToTheFrontAndCaptured()
         If Started() Then Exit Sub
