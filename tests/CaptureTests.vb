@@ -3,14 +3,13 @@ Imports System.IO
 Public Class CaptureTests
 
     ''' <summary>Shows a red window at 50,50 (100 x 100) on the screen, under the main form's left.</summary>
-    Private Shared Function RedWindow() As Form
+    Private Shared Sub RedWindow()
         Dim red As New Form With {.FormBorderStyle = FormBorderStyle.None, .BackColor = Color.Red, .ShowInTaskbar = False,
                                   .StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(50, 50, 100, 100)}
         red.Show()
         MainForm.Show()
         Wait(500)
-        Return red
-    End Function
+    End Sub
 
     ''' <summary>A folder for Specify mode, chosen in the settings before the start.</summary>
     Private Shared Function SpecifyFolder() As String
@@ -18,12 +17,6 @@ Public Class CaptureTests
         Directory.CreateDirectory(SpecifyFolder)
         Settings.ImageSavePathName = SpecifyFolder
         Settings.SpecifyPriority = True
-    End Function
-
-    Private Shared Function Saved() As Bitmap
-        Using stream As New MemoryStream(File.ReadAllBytes(Path.Combine(MainForm.TextBoxPathName.Text, MainForm.TextBoxFileName.Text)))
-            Return New Bitmap(stream)
-        End Using
     End Function
 
     <Fact>

@@ -67,6 +67,13 @@ Public Module Child
         Return True
     End Function
 
+    ''' <summary>The image the last capture saved, under the name and folder the main form shows.</summary>
+    Public Function Saved() As Bitmap
+        Using stream As New MemoryStream(File.ReadAllBytes(Path.Combine(MainForm.TextBoxPathName.Text, MainForm.TextBoxFileName.Text)))
+            Return New Bitmap(stream)
+        End Using
+    End Function
+
     ''' <summary>The error log that LogErrorOut writes on the desktop.</summary>
     Public Function ErrorLog() As String
         Return File.ReadAllText(Directory.GetFiles(Desktop, "*LogErrorOut*").Single(), Text.Encoding.GetEncoding("Shift_JIS"))

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class ProcessTests
 
     <Fact>
@@ -16,7 +14,7 @@ Public Class ProcessTests
             MainForm.ButtonActive.PerformClick()
             Dim window = Geometry("VelteRioTarget")
             target.Kill()
-            Dim image = New Bitmap(Path.Combine(Desktop, MainForm.TextBoxFileName.Text)).Size
+            Dim image = Saved().Size
             Assert.Contains("Width: " & image.Width & vbLf, window)
             Assert.Contains("Height: " & image.Height & vbLf, window)
         End Using
