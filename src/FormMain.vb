@@ -1476,9 +1476,8 @@ ExitProsess:
         '   パス名が存在するならばエクスプローラーを表示する
         '
         If IO.Directory.Exists(ImageSavePathName) Then
-            ' Opens ImageSavePathName, not the text in TextBoxPathName. Starting a folder path
-            ' through the shell opens it in Explorer.
-            System.Diagnostics.Process.Start(ImageSavePathName)
+            ' Opens ImageSavePathName, not the text in TextBoxPathName, in Explorer.
+            System.Diagnostics.Process.Start("EXPLORER.EXE", ImageSavePathName)
         End If
         '
     End Sub

@@ -34,7 +34,8 @@ Friend Class UserSettingsProvider
         Dim values As New SettingsPropertyValueCollection
         For Each setting As SettingsProperty In properties
             Dim value As New SettingsPropertyValue(setting)
-            If saved.ContainsKey(setting.Name) Then value.SerializedValue = saved(setting.Name)
+            ' Nothing, not Mono's empty string, marks a setting that was never saved.
+            value.SerializedValue = If(saved.ContainsKey(setting.Name), saved(setting.Name), Nothing)
             values.Add(value)
         Next
         Return values
@@ -44,7 +45,8 @@ Friend Class UserSettingsProvider
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(SavePathFileName))
         Dim settings As New XElement("settings")
         For Each value As SettingsPropertyValue In values
-            settings.Add(New XElement("setting", New XAttribute("name", value.Name), value.SerializedValue))
+            ' A setting that was never set, or only read, serializes as Nothing: it keeps its default.
+            If value.SerializedValue IsNot Nothing Then settings.Add(New XElement("setting", New XAttribute("name", value.Name), value.SerializedValue))
         Next
         settings.Save(SavePathFileName)
     End Sub

@@ -108,6 +108,19 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
+    Public Sub PathNameClickShowsTheSpecifyFolderInExplorer()
+        If Started() Then
+            Assert.Contains(Path.Combine(Home, "Shots") & vbLf & "Old.png" & vbLf, ChildOutput)
+            Exit Sub
+        End If
+        File.WriteAllText(Path.Combine(SpecifyFolder(), "Old.png"), "")
+        MainForm.Show()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm.LabelPathName, {EventArgs.Empty})
+        Wait(500)
+        Assert.True(MainForm.Visible)
+    End Sub
+
+    <Fact>
     Public Sub SerialLimitDisablesEveryCaptureButton()
         If Started() Then Exit Sub
         Settings.ImageSaveFileName = "Shot"

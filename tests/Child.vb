@@ -16,6 +16,9 @@ Public Module Child
     ''' <summary>The text of every dialog the program showed, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
 
+    ''' <summary>In the test runner: what the last child and the programs it started printed.</summary>
+    Public ChildOutput As String
+
     ''' <summary>The child's home folder, with the Desktop the program saves and logs to.</summary>
     Public Home As String
 
@@ -62,7 +65,8 @@ Public Module Child
                 run.Kill()
                 run.WaitForExit()
             End If
-            Assert.True(run.ExitCode = 0 AndAlso output.Result.Contains("PASSED") <> ends, output.Result & errors.Result)
+            ChildOutput = output.Result
+            Assert.True(run.ExitCode = 0 AndAlso ChildOutput.Contains("PASSED") <> ends, ChildOutput & errors.Result)
         End Using
         Return True
     End Function

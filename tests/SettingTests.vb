@@ -29,6 +29,7 @@ Public Class SettingTests
         Assert.True(MainForm.CheckBoxHidden.Checked And MainForm.CheckBoxTopMost.Checked And MainForm.CheckBoxShadowRemove.Checked)
         Assert.Equal("250", MainForm.TextBoxWaitingTime.Text)
         Assert.Equal(New Rectangle(320, 310, 600, 470), MainForm.Bounds)
+        Assert.Equal("1", Settings.CaptureButton)
     End Sub
 
     <Fact>
