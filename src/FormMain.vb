@@ -141,13 +141,13 @@ Public Class FormMain
         '
         '   画面キャプチャーする
         '
-        Dim HandleGetDC As IntPtr = GetDC(IntPtr.Zero)
         ' Width and height come straight from the caller; for Cutting they come from Val of the
-        ' text boxes. A value of zero or less makes the Bitmap constructor throw
-        ' ArgumentException.
+        ' text boxes, which ButtonCutting_Click keeps at 1 or more. A value of zero or less makes
+        ' the Bitmap constructor throw ArgumentException, before the screen DC is taken.
         Dim Bmp As New Bitmap(SettingWidth, SettingHeight)
         Dim Graphic As Graphics = Graphics.FromImage(Bmp)
         Dim HandleGetHdc As IntPtr = Graphic.GetHdc()
+        Dim HandleGetDC As IntPtr = GetDC(IntPtr.Zero)
         ' GetDC(IntPtr.Zero) is a DC for the whole virtual screen. SettingLeft and SettingTop are
         ' therefore virtual-screen coordinates and may be negative for monitors left of or above
         ' the primary. With the designer defaults, Left -1920, Top 0, 3840x1080 spans a 1920-wide
@@ -189,7 +189,8 @@ Public Class FormMain
                 End If
                 '
         End Select
-        '
+        ' Every caller shows Bmp in PictureBox1 in place of the last capture, which is freed here.
+        If FormMain.PictureBox1.Image IsNot Nothing Then FormMain.PictureBox1.Image.Dispose()
         Return Bmp
         '
     End Function
@@ -203,9 +204,6 @@ Public Class FormMain
     Public Shared Function CaptureActiveWindow() As Bitmap
         '
         Dim HandleGetWindowDC As IntPtr = GetForegroundWindow()
-        ' GetWindowDC covers the whole window, including title bar and borders. So BitBlt source
-        ' coordinates below are relative to the window's top-left corner, not the screen.
-        Dim HandleGetDC As IntPtr = GetWindowDC(HandleGetWindowDC)
         Dim pics As New RECT
         pics = New RECT
         ' GetWindowRect returns screen coordinates and is used here only for the size. Its return
@@ -236,10 +234,13 @@ Public Class FormMain
         End If
         ' With shadow removal on, the width loses ShadowDot twice and the height loses it once.
         ' With it off, the bitmap is the full window rectangle. A width or height of zero or less
-        ' makes the Bitmap constructor throw ArgumentException.
+        ' makes the Bitmap constructor throw ArgumentException, before the window DC is taken.
         Dim Bmp As New Bitmap(pics.right - pics.left - intShadowWidth - intShadowHeight, pics.bottom - pics.top - intShadowTopFlat)
         Dim Graphic As Graphics = Graphics.FromImage(Bmp)
         Dim HandleGetHdc As IntPtr = Graphic.GetHdc()
+        ' GetWindowDC covers the whole window, including title bar and borders. So BitBlt source
+        ' coordinates below are relative to the window's top-left corner, not the screen.
+        Dim HandleGetDC As IntPtr = GetWindowDC(HandleGetWindowDC)
         '
         '   画面キャプチャーする
         '
@@ -275,7 +276,7 @@ Public Class FormMain
                 End If
                 '
         End Select
-
+        If FormMain.PictureBox1.Image IsNot Nothing Then FormMain.PictureBox1.Image.Dispose()
         Return Bmp
         '
     End Function
@@ -327,6 +328,7 @@ Public Class FormMain
                             MessageBoxIcon.Exclamation,
                             MessageBoxDefaultButton.Button1)
             Me.Close()
+            Exit Sub
         End If
         '
         '   フォームの位置を設定する
@@ -790,7 +792,7 @@ Public Class FormMain
         PictureBox1.Image = CaptureSettingScreen(ThisModuleName, ScreenData(1, 1), ScreenData(1, 2), ScreenData(1, 3), ScreenData(1, 4))
         If CheckBoxHidden.Checked = True Then Me.Show()
         '
-        If My.Settings("CaptureButton") = "1" And ComboBoxInterval.SelectedItem <> "" Then
+        If My.Settings("CaptureButton") = "1" And ComboBoxInterval.SelectedItem <> "" And ComboBoxInterval.SelectedItem <> "Off" Then
             ButtonPrimary.BackColor = Color.LightCyan
             ButtonArray(1).BackColor = Color.LightCyan
         Else
@@ -832,7 +834,7 @@ ExitProsess:
         PictureBox1.Image = CaptureSettingScreen(ThisModuleName, ScreenData(2, 1), ScreenData(2, 2), ScreenData(2, 3), ScreenData(2, 4))
         If CheckBoxHidden.Checked = True Then Me.Show()
         '
-        If My.Settings("CaptureButton") = "2" And ComboBoxInterval.SelectedItem <> "" Then
+        If My.Settings("CaptureButton") = "2" And ComboBoxInterval.SelectedItem <> "" And ComboBoxInterval.SelectedItem <> "Off" Then
             ButtonSecondary.BackColor = Color.LightCyan
             ButtonArray(2).BackColor = Color.LightCyan
         Else
@@ -889,7 +891,7 @@ ExitProsess:
                         PictureBox1.Image = CaptureSettingScreen(ThisModuleName, ScreenData(intCtl, 1), ScreenData(intCtl, 2), ScreenData(intCtl, 3), ScreenData(intCtl, 4))
                         If CheckBoxHidden.Checked = True Then Me.Show()
                         '
-                        If My.Settings("CaptureButton") = intCtl.ToString And ComboBoxInterval.SelectedItem <> "" Then
+                        If My.Settings("CaptureButton") = intCtl.ToString And ComboBoxInterval.SelectedItem <> "" And ComboBoxInterval.SelectedItem <> "Off" Then
                             ButtonArray(intCtl).BackColor = Color.LightCyan
                         Else
                             ButtonArray(intCtl).BackColor = Color.LemonChiffon
@@ -956,7 +958,7 @@ ExitProsess:
         Me.TopMost = True
         Me.TopMost = TopMostFlag
         '
-        If My.Settings("CaptureButton") = "Active" And ComboBoxInterval.SelectedItem <> "" Then
+        If My.Settings("CaptureButton") = "Active" And ComboBoxInterval.SelectedItem <> "" And ComboBoxInterval.SelectedItem <> "Off" Then
             ButtonActive.BackColor = Color.LightCyan
         Else
             ButtonActive.BackColor = Color.LemonChiffon
@@ -980,6 +982,13 @@ ExitProsess:
             Call ButtonBackColorSetting(ThisModuleName, "Cutting")
             GoTo ExitProsess
         End If
+        ' A width or height below 1 cannot make a bitmap: the interval stops and nothing is captured.
+        If Val(TextBoxCuttingWidth.Text) < 1 Or Val(TextBoxCuttingHeight.Text) < 1 Then
+            CheckBoxStartStop.Checked = False
+            DialogMessage = "Cutting の Width と Height は 1 以上にしてください。"
+            DialogAnswer = MsgBox(DialogMessage, vbExclamation, DialogTitle)
+            GoTo ExitProsess
+        End If
         '
         PanelLeft.Visible = False
         PanelRight.Visible = False
@@ -997,7 +1006,7 @@ ExitProsess:
         PictureBox1.Image = CaptureSettingScreen(ThisModuleName, Val(TextBoxCuttingLeft.Text), Val(TextBoxCuttingTop.Text), Val(TextBoxCuttingWidth.Text), Val(TextBoxCuttingHeight.Text))
         If CheckBoxHidden.Checked = True Then Me.Show()
         '
-        If My.Settings("CaptureButton") = "Cutting" And ComboBoxInterval.SelectedItem <> "" Then
+        If My.Settings("CaptureButton") = "Cutting" And ComboBoxInterval.SelectedItem <> "" And ComboBoxInterval.SelectedItem <> "Off" Then
             ButtonCutting.BackColor = Color.LightCyan
         Else
             ButtonCutting.BackColor = Color.LemonChiffon
@@ -1259,12 +1268,15 @@ ExitProsess:
                                 vbCrLf &
                                 "'Primary' に設定してアプリを再起動しまます。"
                 LogErrorOut(ThisModuleName, DialogMessage)
+                TimerInterval.Enabled = False
                 DialogAnswer = MsgBox(DialogMessage,
-                                      vbOKCancel + vbCritical + vbQuestion,
+                                      vbOKCancel + vbCritical,
                                       DialogTitle)
-                ' On OK, Application.Restart starts a new instance. The End after this If then
-                ' terminates this process whatever the answer was.
+                ' On OK, CaptureButton is saved as Primary and Application.Restart starts a new
+                ' instance. The End after this If then terminates this process whatever the answer was.
                 If DialogAnswer = vbOK Then
+                    My.Settings("CaptureButton") = "1"
+                    My.Settings.Save()
                     Application.Restart()
                 End If
                 End
@@ -1489,28 +1501,28 @@ ExitProsess:
 
     Private Sub TextBoxCuttingLeft_Leave(sender As Object, e As EventArgs) Handles TextBoxCuttingLeft.Leave
         '
-        My.Settings("Cutting_Left") = Integer.Parse(TextBoxCuttingLeft.Text)
+        My.Settings("Cutting_Left") = CInt(Val(TextBoxCuttingLeft.Text))
         My.Settings.Save()
         '
     End Sub
 
     Private Sub TextBoxCuttingTop_Leave(sender As Object, e As EventArgs) Handles TextBoxCuttingTop.Leave
         '
-        My.Settings("Cutting_Top") = Integer.Parse(TextBoxCuttingTop.Text)
+        My.Settings("Cutting_Top") = CInt(Val(TextBoxCuttingTop.Text))
         My.Settings.Save()
         '
     End Sub
 
     Private Sub TextBoxCuttingWidth_Leave(sender As Object, e As EventArgs) Handles TextBoxCuttingWidth.Leave
         '
-        My.Settings("Cutting_Width") = Integer.Parse(TextBoxCuttingWidth.Text)
+        My.Settings("Cutting_Width") = CInt(Val(TextBoxCuttingWidth.Text))
         My.Settings.Save()
         '
     End Sub
 
     Private Sub TextBoxCuttingHeight_Leave(sender As Object, e As EventArgs) Handles TextBoxCuttingHeight.Leave
         '
-        My.Settings("Cutting_Height") = Integer.Parse(TextBoxCuttingHeight.Text)
+        My.Settings("Cutting_Height") = CInt(Val(TextBoxCuttingHeight.Text))
         My.Settings.Save()
         '
     End Sub

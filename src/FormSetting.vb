@@ -91,6 +91,7 @@ Public Class FormSetting
 
             ' Display Size Set
             Me.MaximumSize = DisplaySize.Size
+            DisplaySize.Dispose()
 
         End If
 
@@ -295,9 +296,8 @@ Public Class FormSetting
                         SettingValue = ""
                     Else
                         ' LineHead2 is 16 spaces plus `<value>`, 23 characters. If no "<" follows,
-                        ' InStr returns 0, the length goes negative and Mid throws. The Catch
-                        ' below then ends the program.
-                        SettingValue = Mid(ReadRecord, LineHead2Len + 1, InStr(LineHead2Len + 2, ReadRecord, "<") - LineHead2Len - 1)
+                        ' as in a value that spans lines, InStr returns 0 and the value is empty.
+                        SettingValue = Mid(ReadRecord, LineHead2Len + 1, Math.Max(0, InStr(LineHead2Len + 2, ReadRecord, "<") - LineHead2Len - 1))
                     End If
 
                     ' .Config.Setting 値の取得
@@ -505,6 +505,10 @@ Public Class FormSetting
                 ' "b,c".
                 SettingName = Strings.Left(ReadRecord, InStr(ReadRecord, ",") - 1)
                 SettingValue = Strings.Right(ReadRecord, Len(ReadRecord) - InStr(ReadRecord, ","))
+                ' Export puts an apostrophe before a value that holds a double quote.
+                If Strings.Left(SettingValue, 1) = "'" And InStr(SettingValue, """") > 0 Then
+                    SettingValue = Mid(SettingValue, 2)
+                End If
 
             End If
 

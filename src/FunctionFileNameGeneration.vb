@@ -21,6 +21,7 @@ Module FunctionFileNameGeneration
             Dim FileNameRead As String = "00"
             Dim FileNameMax As String = "00"
             Dim FileNameLimit As String = "99"
+            Dim FileNameLimitWarned As Boolean = False
 
             Dim FileNameGet As String = UCase(Path.Combine(FormMain.TextBoxPathName.Text, ImageSaveFileName))
 
@@ -38,15 +39,18 @@ Module FunctionFileNameGeneration
 
                                 If FileNameMax <= FileNameRead Then
                                     ' The next serial is one above the highest seen, kept to two
-                                    ' digits: "07" gives Str(108) = " 108", so "08".
-                                    FileNameMax = Right(Str(100 + Val(FileNameRead) + 1), 2)
+                                    ' digits and to the limit: "07" gives Str(108) = " 108", so
+                                    ' "08", and "99" stays "99".
+                                    FileNameMax = Right(Str(100 + Math.Min(Val(FileNameRead) + 1, Val(FileNameLimit))), 2)
                                 Else
 
                                 End If
 
                                 ' Once the next serial reaches the limit, every capture button and
-                                ' the start/stop box are disabled and a warning is shown.
-                                If FileNameMax = FileNameLimit Then
+                                ' the start/stop box are disabled and a warning is shown, once a
+                                ' scan, whatever files come after.
+                                If FileNameMax = FileNameLimit And FileNameLimitWarned = False Then
+                                    FileNameLimitWarned = True
                                     FormMain.ButtonPrimary.Enabled = False
                                     FormMain.Button1st.Enabled = False
                                     FormMain.ButtonSecondary.Enabled = False

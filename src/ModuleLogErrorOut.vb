@@ -42,7 +42,6 @@ Module ModuleLogErrorOut
             DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.RetryCancel)
             End
         End Try
-        MsgBox(ModuleName)
     End Sub
 
 End Module

@@ -54,6 +54,11 @@ Public Class CaptureTests
         Assert.Equal(New Size(300, 200), image.Size)
         Assert.Equal(Color.Black.ToArgb(), image.GetPixel(50, 100).ToArgb())
         Assert.Equal(Color.Red.ToArgb(), image.GetPixel(200, 100).ToArgb())
+        ' An empty width makes no bitmap: a message, and the last capture stays.
+        MainForm.TextBoxCuttingWidth.Text = ""
+        MainForm.ButtonCutting.PerformClick()
+        Assert.Contains("1 以上", Messages.Single())
+        Assert.Equal(New Size(300, 200), Saved().Size)
     End Sub
 
     <Fact>
@@ -64,8 +69,13 @@ Public Class CaptureTests
         MainForm.TextBoxCuttingWidth.Text = "640"
         MainForm.ButtonClose.Select()
         Wait(100)
+        MainForm.TextBoxCuttingHeight.Select()
+        MainForm.TextBoxCuttingHeight.Text = ""
+        MainForm.ButtonClose.Select()
+        Wait(100)
         Settings.Reload()
         Assert.Equal(640, Settings.Cutting_Width)
+        Assert.Equal(0, Settings.Cutting_Height)
     End Sub
 
     <Fact>
@@ -128,6 +138,12 @@ Public Class CaptureTests
         MainForm.Show()
         Assert.Contains("制限値の 99", Messages.Single())
         Assert.False(MainForm.ButtonPrimary.Enabled Or MainForm.ButtonActive.Enabled Or MainForm.ButtonCutting.Enabled Or MainForm.Button1st.Enabled)
+        ' A serial 99 already there stays the limit: it does not wrap to 00.
+        Messages.Clear()
+        File.WriteAllText(Path.Combine(Desktop, "Shot 00.png"), "")
+        File.Move(Path.Combine(Desktop, "Shot 98.png"), Path.Combine(Desktop, "Shot 99.png"))
+        Assert.Equal("Shot 99.png", FuncFileNameGeneration(""))
+        Assert.Contains("制限値の 99", Messages.Single())
     End Sub
 
     <Fact>
@@ -138,6 +154,7 @@ Public Class CaptureTests
         Assert.True(MainForm.RadioButtonSpecify.Checked)
         Directory.Delete(folder)
         MainForm.ButtonPrimary.PerformClick()
+        Assert.Equal(2, Messages.Count)
         Assert.Equal("保存に失敗しました。", Messages.Last())
         Assert.Contains("保存に失敗しました。", ErrorLog())
     End Sub

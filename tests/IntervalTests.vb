@@ -57,7 +57,7 @@ Public Class IntervalTests
         MainForm.ComboBoxInterval.SelectedItem = "1"
         Assert.Contains("ButtonName = Bad", Messages.Single())
         ' The restart offer is declined, or the test would start again.
-        Answer(DialogResult.OK, DialogResult.Cancel)
+        Answer(DialogResult.Cancel)
         MainForm.CheckBoxStartStop.Checked = True
         Wait(3000)
     End Sub

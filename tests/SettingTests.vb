@@ -74,6 +74,10 @@ Public Class SettingTests
         Dim setting = SettingScreen()
         Dim exported = Path.Combine(ExecutePathName, ExecuteBaseName & ".Setting.Export.csv")
         Dim import = Path.Combine(ExecutePathName, ExecuteBaseName & ".Setting.Inport.csv")
+        ' The config read, with a value that spans two lines.
+        Dim config = Path.Combine(Home, "Spans.config")
+        File.WriteAllText(config, File.ReadAllText(Path.Combine(ExecutePathName, ExecuteBaseName & ".exe.config")).Replace("<value>100</value>", "<value>100" & vbLf & "</value>"))
+        GetType(FormSetting).GetField("SettingPathFileName", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(setting, config)
         Answer(DialogResult.No)
         setting.ButtonExport.Visible = True
         setting.ButtonExport.PerformClick()
