@@ -154,6 +154,7 @@ Public Class CaptureTests
         Assert.True(MainForm.RadioButtonSpecify.Checked)
         Directory.Delete(folder)
         MainForm.ButtonPrimary.PerformClick()
+        ' The folder check's message, then the failure: no other dialog.
         Assert.Equal(2, Messages.Count)
         Assert.Equal("保存に失敗しました。", Messages.Last())
         Assert.Contains("保存に失敗しました。", ErrorLog())
