@@ -203,23 +203,13 @@ Public Class FormMain
     ''' </summary>
     Public Shared Function CaptureActiveWindow() As Bitmap
         '
-        Dim HandleGetWindowDC As IntPtr = GetForegroundWindow()
-        Dim pics As New RECT
-        pics = New RECT
+        Dim HandleForegroundWindow As IntPtr = GetForegroundWindow()
+        Dim WindowRect As New RECT
         ' GetWindowRect returns screen coordinates and is used here only for the size. Its return
         ' value is ignored. If it fails, the rect stays all zero and the Bitmap constructor below
         ' throws.
-        GetWindowRect(HandleGetWindowDC, pics)
+        GetWindowRect(HandleForegroundWindow, WindowRect)
         '
-        '   画面のサイズを求める
-        '
-        Dim intSrnWidth As Integer = Math.Abs(Screen.PrimaryScreen.Bounds.Width)   ' 画面横ドット数
-        Dim intSrnHeight As Integer = Math.Abs(Screen.PrimaryScreen.Bounds.Height) ' 画面縦ドット数
-        Dim intRectHeight As Integer = Screen.PrimaryScreen.WorkingArea.Width      ' 画面横-フッター
-        Dim intRectWidth As Integer = Screen.PrimaryScreen.WorkingArea.Height      ' 画面縦-フッター
-        '
-        Dim intActvWidth As Integer = pics.right - pics.left
-        Dim intActvHeight As Integer = pics.bottom - pics.top
         Dim intShadowWidth As Integer   '   右端の影面積
         Dim intShadowHeight As Integer  '   右端の影面積
         Dim intShadowTopFlat As Integer
@@ -235,12 +225,12 @@ Public Class FormMain
         ' With shadow removal on, the width loses ShadowDot twice and the height loses it once.
         ' With it off, the bitmap is the full window rectangle. A width or height of zero or less
         ' makes the Bitmap constructor throw ArgumentException, before the window DC is taken.
-        Dim Bmp As New Bitmap(pics.right - pics.left - intShadowWidth - intShadowHeight, pics.bottom - pics.top - intShadowTopFlat)
+        Dim Bmp As New Bitmap(WindowRect.right - WindowRect.left - intShadowWidth - intShadowHeight, WindowRect.bottom - WindowRect.top - intShadowTopFlat)
         Dim Graphic As Graphics = Graphics.FromImage(Bmp)
         Dim HandleGetHdc As IntPtr = Graphic.GetHdc()
         ' GetWindowDC covers the whole window, including title bar and borders. So BitBlt source
         ' coordinates below are relative to the window's top-left corner, not the screen.
-        Dim HandleGetDC As IntPtr = GetWindowDC(HandleGetWindowDC)
+        Dim HandleGetDC As IntPtr = GetWindowDC(HandleForegroundWindow)
         '
         '   画面キャプチャーする
         '
@@ -248,7 +238,7 @@ Public Class FormMain
         Graphic.ReleaseHdc(HandleGetHdc)
         Graphic.Dispose()
         ' The DC must be released with the same window handle that GetWindowDC received.
-        ReleaseDC(HandleGetWindowDC, HandleGetDC)
+        ReleaseDC(HandleForegroundWindow, HandleGetDC)
         '
         '   キャプチャーした画面を保存する
         '
@@ -377,7 +367,7 @@ Public Class FormMain
             '
             LogDisplayOut(ThisModuleName, Display.DeviceName & "  X = " & Strings.Right(Strings.Space(5) & ScreenData(ScreenNumber, 1).ToString, 5) & _
                                           "  Y = " & Strings.Right(Strings.Space(5) & ScreenData(ScreenNumber, 2).ToString, 5) & _
-                                          "  Width = " & Strings.Right(Strings.Space(5) & ScreenData(ScreenNumber, 3).ToString, 5).ToString & _
+                                          "  Width = " & Strings.Right(Strings.Space(5) & ScreenData(ScreenNumber, 3).ToString, 5) & _
                                           "  Height = " & Strings.Right(Strings.Space(5) & ScreenData(ScreenNumber, 4).ToString, 5))
         Next
         '
@@ -603,9 +593,6 @@ Public Class FormMain
                 ComboBoxInterval.Text = IntervalTime
                 CheckBoxStartStop.Enabled = True
             End If
-            '
-            Dim intScreenWidth As Integer = Screen.PrimaryScreen.Bounds.Width
-            Dim intScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
             '
             TextBoxCuttingLeft.Text = My.Settings("Cutting_Left")
             TextBoxCuttingTop.Text = My.Settings("Cutting_Top")
@@ -1241,7 +1228,7 @@ ExitProsess:
                 '
             Case "3", "4", "5", "6"
                 ' The stored CaptureButton value is the ButtonArray index; "4" gives index 4.
-                Dim intNumber As Integer = CInt(Val(My.Settings("CaptureButton")))
+                Dim intNumber As Integer = Val(My.Settings("CaptureButton"))
                 ButtonArray(intNumber).BackColor = Color.Cyan
                 System.Threading.Thread.Sleep(200)
                 Call ButtonArray(intNumber).PerformClick()
