@@ -198,7 +198,7 @@ Public Class FormSetting
 
     End Sub
 
-    Private Sub FormMain_ResizeEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub FormSetting_ResizeEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
 
         Dim ThisModuleName As String = $"{ThisFormName}.{System.Reflection.MethodBase.GetCurrentMethod().Name}"
 
@@ -445,7 +445,6 @@ Public Class FormSetting
         Dim InportCount As Integer = 0
         Dim SettingCount As Integer = My.Settings.Item("MySettingCount")
         Dim WriteCount As Integer = 0
-        Dim BooleanVal As Boolean
         Dim IntegerVal As Integer
         Dim SingleVal As Single
 
@@ -745,7 +744,7 @@ Public Class FormSetting
 
                                 Try
                                     ' Setting Vaue Set
-                                    My.Settings.Item(SettingName) = SettingValue.ToString
+                                    My.Settings.Item(SettingName) = SettingValue
 
                                 Catch ex As Exception
 
@@ -797,7 +796,7 @@ Public Class FormSetting
 
                                 Try
                                     ' Setting Vaue Set
-                                    My.Settings.Item(SettingName) = SettingValue.ToString
+                                    My.Settings.Item(SettingName) = SettingValue
 
                                 Catch ex As Exception
 
@@ -1076,10 +1075,10 @@ Public Class FormSetting
         End If
 
         ErrorLogFile.Write(Format(Now, "yyyy/MM/dd") & "  " & Format(Now, "HH:mm:ss.fff") & vbCrLf)
-        ErrorLogFile.Write(Format("----------------------------------------------------------------" & vbCrLf, ""))
-        ErrorLogFile.Write(Format("    ErrorCount = " & ErrorLogCount.ToString & vbCrLf, ""))
+        ErrorLogFile.Write("----------------------------------------------------------------" & vbCrLf)
+        ErrorLogFile.Write("    ErrorCount = " & ErrorLogCount.ToString & vbCrLf)
         ErrorLogFile.Write(ErrorMessage & vbCrLf)
-        ErrorLogFile.Write(Format("----------------------------------------------------------------" & vbCrLf, ""))
+        ErrorLogFile.Write("----------------------------------------------------------------" & vbCrLf)
         ErrorLogFile.Write(vbCrLf)
 
         ErrorLogFile.Close()
