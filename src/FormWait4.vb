@@ -40,8 +40,7 @@ Public Class FormWait4
     Private Sub Timer1Sec_Tick(sender As Object, e As EventArgs) Handles Timer1Sec.Tick
         Dim ThisSubName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
 
-        ' Must match the Timer1Sec interval of 200, or the countdown drifts from real time.
-        WaitCount = WaitCount + 200
+        WaitCount = WaitCount + Timer1Sec.Interval
 
         If WaitCount Mod 400 = 0 Then
             ButtonEnd.BackColor = Color.LightCyan

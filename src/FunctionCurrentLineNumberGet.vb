@@ -4,9 +4,7 @@ Module FunctionCurrentLineNumberGet
     ''' </summary>
     Public Function FuncCurrentLineNumberGet(<System.Runtime.CompilerServices.CallerLineNumber> Optional ByVal CallerLineNumber As Integer = 0) As Integer
         Dim ThisSubName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-        Dim ThisLineNumber As Integer = CallerLineNumber
 
-
-        Return ThisLineNumber
+        Return CallerLineNumber
     End Function
 End Module

@@ -35,13 +35,11 @@ Module ModuleFormPositionCheck
         ' With DisplaySizeNoCheckFlag set, no check and no dialog happen.
         If DisplaySizeNoCheckFlag = False Then
 
-            Dim ScreenLoop As Integer = ScreenMax
-
             ' ScreenCount is shared state; this loop resets it and leaves it at ScreenMax + 1.
             ' Rows run 1 to ScreenMax; columns 1 and 2 are the origin, 3 and 4 width and height.
             ScreenCount = 1
 
-            Do Until ScreenCount > ScreenLoop
+            Do Until ScreenCount > ScreenMax
 
                 ScreenX1 = ScreenData(ScreenCount, 1)
                 ScreenY1 = ScreenData(ScreenCount, 2)

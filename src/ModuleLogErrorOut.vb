@@ -18,7 +18,6 @@ Module ModuleLogErrorOut
             LogErrorOutFileName = ""
         End If
         If LogErrorOutFileName = "" Then
-            LogErrorOutPathName = LogErrorOutPathName
             LogErrorOutFileName = DialogTitlePrefix & ProgramTitle & " " & ModuleName & " " & ComputerName & " " & UserName & " " & Format(Now, "yyyy_MM_dd") & " " & DayOfWeek & " " & Format(Now, "HH_mm_ss") & ".txt"
         End If
         Try
