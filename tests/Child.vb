@@ -50,7 +50,7 @@ Public Module Child
                             <CallerMemberName> Optional test As String = "") As Boolean
         If Environment.GetEnvironmentVariable(TestVariable) IsNot Nothing Then Return False
         Home = Path.Combine(Path.GetTempPath(), "VelteRio.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(Home, "Desktop"))
+        Directory.CreateDirectory(Desktop)
         Dim testClass As String = New StackFrame(1).GetMethod().DeclaringType.FullName
         Dim program As String = New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath
         Dim start As New ProcessStartInfo("mono", """" & program & """ " & options) With {
